@@ -1167,3 +1167,103 @@ Public Enum choiceType
     '''<remarks/>
     N
 End Enum
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.0.30319.1"),  _
+ System.SerializableAttribute(),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.gep.mtss.gov.pt/sguri/ru"),  _
+ System.Xml.Serialization.XmlRootAttribute("ru", [Namespace]:="http://www.gep.mtss.gov.pt/sguri/ru", IsNullable:=false)>  _
+Public Class ruType
+    
+    Private headerField As headerType
+    
+    Private bodyField As bodyType
+    
+    '''<remarks/>
+    Public Property header() As headerType
+        Get
+            Return Me.headerField
+        End Get
+        Set
+            Me.headerField = Value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property body() As bodyType
+        Get
+            Return Me.bodyField
+        End Get
+        Set
+            Me.bodyField = Value
+        End Set
+    End Property
+End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.0.30319.1"),  _
+ System.SerializableAttribute(),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.gep.mtss.gov.pt/sguri/ru")>  _
+Public Class headerType
+    
+    Private aplicacaoField As aplicacaoType
+    
+    '''<remarks/>
+    Public Property aplicacao() As aplicacaoType
+        Get
+            Return Me.aplicacaoField
+        End Get
+        Set
+            Me.aplicacaoField = Value
+        End Set
+    End Property
+End Class
+
+'''<remarks/>
+<System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.0.30319.1"),  _
+ System.SerializableAttribute(),  _
+ System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.gep.mtss.gov.pt/sguri/ru")>  _
+Public Class aplicacaoType
+    
+    Private empresaField As String
+    
+    Private nomeField As String
+    
+    Private versaoField As String
+    
+    '''<remarks/>
+    Public Property empresa() As String
+        Get
+            Return Me.empresaField
+        End Get
+        Set
+            Me.empresaField = Value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property nome() As String
+        Get
+            Return Me.nomeField
+        End Get
+        Set
+            Me.nomeField = Value
+        End Set
+    End Property
+    
+    '''<remarks/>
+    Public Property versao() As String
+        Get
+            Return Me.versaoField
+        End Get
+        Set
+            Me.versaoField = Value
+        End Set
+    End Property
+End Class

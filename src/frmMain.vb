@@ -332,7 +332,7 @@ Public Class frmMain
                     With xAnexoQp
                         .ano = m_Ano
                         .entidade = "" & oRs.GetValue(oRs.GetOrdinal("RUEmpresaID"))
-                        .nome_entidade = "CYRAREN - SISTEMAS DE INFORMAÇÃO, LDA"
+                        .nome_entidade = "" & oRs.GetValue(oRs.GetOrdinal("NomeEmp"))
                         ' This is a placeholder; the real total is set after the loop.
                         .total_pess_servico_31Out = 1
                     End With
@@ -393,9 +393,11 @@ Public Class frmMain
                 ' rejects with an exception.
                 If CDec("" & oRs.GetValue(oRs.GetOrdinal("rem_devida_out"))) > 0 Then
                     .rem_devida_Out = "" & oRs.GetValue(oRs.GetOrdinal("rem_devida_out"))
+                    .rem_devida_OutSpecified = True
                 End If
                 If CDec("" & oRs.GetValue(oRs.GetOrdinal("rem_paga_out"))) > 0 Then
                     .rem_paga_Out = "" & oRs.GetValue(oRs.GetOrdinal("rem_paga_out"))
+                    .rem_paga_OutSpecified = True
                 End If
 
                 ' Exactly one motive element is always written, even when the column is empty.
@@ -405,14 +407,19 @@ Public Class frmMain
 
                 .horas_remun_Out = "" & oRs.GetValue(oRs.GetOrdinal("horas_remun_Out"))
                 .sub_ref_Out = "" & oRs.GetValue(oRs.GetOrdinal("sub_ref_Out"))
+                .sub_ref_OutSpecified = True
 
                 .sub_turn_Out = "" & oRs.GetValue(oRs.GetOrdinal("sub_turn_Out"))
+                .sub_turn_OutSpecified = True
 
                 .out_sub_Out = "" & oRs.GetValue(oRs.GetOrdinal("out_sub_Out"))
+                .out_sub_OutSpecified = True
 
                 .prest_ir_Out = "" & oRs.GetValue(oRs.GetOrdinal("prest_ir_Out"))
+                .prest_ir_OutSpecified = True
 
                 .r_supl_Out = "" & oRs.GetValue(oRs.GetOrdinal("r_supl_Out"))
+                .r_supl_OutSpecified = True
 
                 .horas_supl_Out = "" & oRs.GetValue(oRs.GetOrdinal("horas_supl_Out"))
                 .aplic_irct = New trabalhadorTypeAplic_irct
