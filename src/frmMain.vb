@@ -94,6 +94,7 @@ Public Class frmMain
             PutText("Indicar nome do ficheiro e exportar dados!")
 
         Catch ex As Exception
+            oCon.Close()
             btn_Criar.Enabled = False
 
             addText("-------> ERROS <-------------")
@@ -138,7 +139,7 @@ Public Class frmMain
                     m_FileXML = .FileName
                     bFile = True
                 Else
-                    m_FileXML = "RU_QP_" & m_NIFEmp.Replace(" ", "").Trim & ".xml"
+                    m_FileXML = "RU_QP_" & ("" & m_NIFEmp).Replace(" ", "").Trim & ".xml"
                     .FileName = ""
                     bFile = False
                 End If
@@ -389,13 +390,12 @@ Public Class frmMain
                 .dur_temp_trab.Value = "" & oRs.GetValue(oRs.GetOrdinal("dur_temp_trab"))
                 .org_temp_trab = New trabalhadorTypeOrg_temp_trab
                 .org_temp_trab.Value = "" & oRs.GetValue(oRs.GetOrdinal("org_temp_trab"))
-                ' These amounts are written only when positive. A NULL becomes "", which CDec
-                ' rejects with an exception.
-                If CDec("" & oRs.GetValue(oRs.GetOrdinal("rem_devida_out"))) > 0 Then
+                ' These amounts are written only when positive; a NULL is not written either.
+                If Not IsDBNull(oRs.GetValue(oRs.GetOrdinal("rem_devida_out"))) AndAlso CDec("" & oRs.GetValue(oRs.GetOrdinal("rem_devida_out"))) > 0 Then
                     .rem_devida_Out = "" & oRs.GetValue(oRs.GetOrdinal("rem_devida_out"))
                     .rem_devida_OutSpecified = True
                 End If
-                If CDec("" & oRs.GetValue(oRs.GetOrdinal("rem_paga_out"))) > 0 Then
+                If Not IsDBNull(oRs.GetValue(oRs.GetOrdinal("rem_paga_out"))) AndAlso CDec("" & oRs.GetValue(oRs.GetOrdinal("rem_paga_out"))) > 0 Then
                     .rem_paga_Out = "" & oRs.GetValue(oRs.GetOrdinal("rem_paga_out"))
                     .rem_paga_OutSpecified = True
                 End If

@@ -64,6 +64,8 @@ Public Class ExportarTests
                 Assert.Equal(120.25D, .sub_ref_Out)
             End With
             Assert.False(.estabs(0).trabalhadores(1).rem_devida_OutSpecified)
+            ' Her rem_paga_out is NULL.
+            Assert.False(.estabs(0).trabalhadores(1).rem_paga_OutSpecified)
         End With
     End Sub
 
