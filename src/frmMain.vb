@@ -301,8 +301,7 @@ Public Class frmMain
 
         With BarraP
             .Value = 0
-            ' Each row advances the bar four times (at 522, 549, 561 and 613), so 30 rows give a
-            ' maximum of 120.
+            ' Each row advances the bar four times, so 30 rows give a maximum of 120.
             .Maximum = nCount * 4
             .Visible = True
         End With
