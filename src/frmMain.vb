@@ -457,7 +457,7 @@ Public Class frmMain
         If GerarFicheiroQP Then
 
             Try
-                objXml.WriteXML((lblNome.Text))
+                objXml.WriteXML(lblNome.Text)
             Catch ex
                 MsgBox(ex.Message)
                 GerarFicheiroQP = False
