@@ -189,16 +189,16 @@ Public Class frmMain
     Private Sub ValidarXML()
 
         Dim xmlreader As XmlReader
-        Dim reader As XmlReaderSettings = New XmlReaderSettings
+        Dim settings As XmlReaderSettings = New XmlReaderSettings
         Dim ex As Exception
 
         TextBox2.Text = "VALIDAÇÃO XML: " & vbNewLine & lblNome.Text
 
         Try
-            reader.ProhibitDtd = False
-            reader.Schemas.Add("", My.Application.Info.DirectoryPath() & "\YETOrder.xsd")
-            reader.ValidationType = ValidationType.Schema
-            reader.XmlResolver = Nothing
+            settings.ProhibitDtd = False
+            settings.Schemas.Add("", My.Application.Info.DirectoryPath() & "\YETOrder.xsd")
+            settings.ValidationType = ValidationType.Schema
+            settings.XmlResolver = Nothing
         Catch ex
             MsgBox("ERRO ESQUEMA:" & ex.Message)
             Exit Sub
@@ -207,11 +207,11 @@ Public Class frmMain
 
         ' The handler must be attached before the reader is created so that errors raised during
         ' Read reach ValidationCallBack.
-        AddHandler reader.ValidationEventHandler, AddressOf ValidationCallBack
+        AddHandler settings.ValidationEventHandler, AddressOf ValidationCallBack
 
         xmlreader = Nothing
         Try
-            xmlreader = XmlReader.Create(lblNome.Text, reader)
+            xmlreader = XmlReader.Create(lblNome.Text, settings)
             ' The node count is unknown, so the bar cycles from 1 to 25 only to show activity.
             BarraP.Maximum = 25
             BarraP.Value = 1
@@ -258,10 +258,10 @@ Public Class frmMain
         Dim sSql As String = ""
         Dim nCount As Integer = 0
         Dim nCount2 As Integer = 0
-        Dim nContEstab As Integer
+        Dim nRowEstabId As Integer
         Dim nEstabId As Integer = -1
         Dim nEstabCount As Integer = 0
-        Dim nNewEstab As Integer = 0
+        Dim nEstabWorkers As Integer = 0
 
         Dim ex As Exception
 
@@ -320,14 +320,14 @@ Public Class frmMain
         End With
         nEstabId = -1
         nEstabCount = 0
-        nNewEstab = 0
+        nEstabWorkers = 0
         nCount = 0
         Do While oRs.Read 'loop principal
             BarraP.Value = BarraP.Value + 1
 
             ' This is converted to Integer, so a NULL or non-numeric value throws.
-            nContEstab = "" & oRs.GetValue(oRs.GetOrdinal("RUEstabID"))
-            If nContEstab <> nEstabId Then 'é novo estab
+            nRowEstabId = "" & oRs.GetValue(oRs.GetOrdinal("RUEstabID"))
+            If nRowEstabId <> nEstabId Then 'é novo estab
                 If nEstabId = -1 Then 'é o primeiro registo
                     With xAnexoQp
                         .ano = m_Ano
@@ -338,7 +338,7 @@ Public Class frmMain
                     End With
                 Else 'não é o primeiro
                     ' Closes the previous establishment with the number of workers added to it.
-                    xAnexoQp.estabs(nEstabCount - 1).pess_servico_31Out = nNewEstab
+                    xAnexoQp.estabs(nEstabCount - 1).pess_servico_31Out = nEstabWorkers
                 End If
                 xEstab = New anexo_qpTypeEstab
                 With xAnexoQp
@@ -348,11 +348,11 @@ Public Class frmMain
                     .estabs(nEstabCount) = xEstab
                 End With
                 With xEstab
-                    .id = nContEstab
+                    .id = nRowEstabId
                     .pess_servico_31Out = 0
                 End With
                 nEstabCount += 1
-                nNewEstab = 0
+                nEstabWorkers = 0
             End If
 
             BarraP.Value = BarraP.Value + 1
@@ -431,22 +431,22 @@ Public Class frmMain
 
             BarraP.Value = BarraP.Value + 1
             With xAnexoQp
-                ' nNewEstab is the worker's index within the current establishment and resets to 0
-                ' for each new one.
-                ReDim Preserve .estabs(nEstabCount - 1).trabalhadores(nNewEstab)
-                .estabs(nEstabCount - 1).trabalhadores(nNewEstab) = xTrabalhador
+                ' The workers added so far to the current establishment give the new worker's index;
+                ' nEstabWorkers resets to 0 for each new establishment.
+                ReDim Preserve .estabs(nEstabCount - 1).trabalhadores(nEstabWorkers)
+                .estabs(nEstabCount - 1).trabalhadores(nEstabWorkers) = xTrabalhador
             End With
             nCount = nCount + 1
-            nNewEstab = nNewEstab + 1
+            nEstabWorkers = nEstabWorkers + 1
 
-            nEstabId = nContEstab
+            nEstabId = nRowEstabId
         Loop
 
         ' No later establishment change closes the last one, so its count is written here. Zero
         ' rows leave estabs empty.
         If nEstabCount > 0 Then 'esta a tentar atualizar o ultimo estab
-            xAnexoQp.estabs(nEstabCount - 1).id = nContEstab
-            xAnexoQp.estabs(nEstabCount - 1).pess_servico_31Out = nNewEstab
+            xAnexoQp.estabs(nEstabCount - 1).id = nRowEstabId
+            xAnexoQp.estabs(nEstabCount - 1).pess_servico_31Out = nEstabWorkers
         End If
         oRs.Close()
         oCon.Close()
