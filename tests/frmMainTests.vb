@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 1: the form opens on the company of QPessoal and the year.
+''' The form opens on the company of QPessoal and the year.
 ''' </summary>
 Public Class AbrirFormTests
 
@@ -29,7 +29,7 @@ Public Class AbrirFormTests
 End Class
 
 ''' <summary>
-''' Job 2: Button1 picks the destination and btn_Criar writes the annex.
+''' Button1 picks the destination and btn_Criar writes the annex.
 ''' </summary>
 Public Class ExportarTests
 
@@ -109,7 +109,7 @@ Public Class ExportarTests
 End Class
 
 ''' <summary>
-''' Job 3: with LerXML checked, Button1 opens an annex file and GetFicheiro reads it.
+''' With LerXML checked, Button1 opens an annex file and GetFicheiro reads it.
 ''' </summary>
 Public Class LerFicheiroTests
 
@@ -144,7 +144,7 @@ Public Class LerFicheiroTests
 End Class
 
 ''' <summary>
-''' Job 4: btExit closes the form.
+''' btExit closes the form.
 ''' </summary>
 Public Class SairTests
 
