@@ -257,7 +257,6 @@ Public Class frmMain
         Dim oRs As SqlDataReader = Nothing
         Dim sSql As String = ""
         Dim nCount As Integer = 0
-        Dim nCount2 As Integer = 0
         Dim nRowEstabId As Integer
         Dim nEstabId As Integer = -1
         Dim nEstabCount As Integer = 0
@@ -272,7 +271,6 @@ Public Class frmMain
         Dim xBody As New bodyType
         Dim xAnexos As New anexosType
         Dim xAnexoQp As New anexo_qpType
-        Dim xCae As New caeType
         Dim xEstab As anexo_qpTypeEstab = Nothing
         Dim xTrabalhador As trabalhadorType
 
